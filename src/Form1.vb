@@ -95,7 +95,8 @@ Public Class Form1
             MsgBox("ce n'est pas la derniere version", MsgBoxStyle.Information, "maj")
             ' DownloadFile is synchronous, so the window stays unresponsive until the download
             ' ends.
-            My.Computer.Network.DownloadFile("https://downloads.example/capture-photo/capture%20d'ecran.exe", "C:\capturecool/capture.exe")
+            System.IO.Directory.CreateDirectory("C:\capturecool")
+            My.Computer.Network.DownloadFile(System.Configuration.ConfigurationManager.AppSettings("urlmaj"), "C:\capturecool/capture.exe")
 
 
         End If

@@ -1,0 +1,5 @@
+Public Class mode_pro
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class
