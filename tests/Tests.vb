@@ -12,7 +12,14 @@ Module Tests
         Dim start As New Timer With {.Interval = 300}
         AddHandler start.Tick, Sub()
                                    start.Stop()
-                                   RunAll()
+                                   Test("start", AddressOf Started)
+                                   Test("capturer", AddressOf Capturer)
+                                   Test("exporter", AddressOf Exporter)
+                                   Test("ouvrir", AddressOf Ouvrir)
+                                   Test("clé de license", AddressOf CleDeLicense)
+                                   Test("mode pro box", AddressOf ModeProBox)
+                                   Test("enregistreur", AddressOf Enregistreur)
+                                   Test("maj", AddressOf Maj)
                                    For Each open In Application.OpenForms.Cast(Of Form).ToList : open.Close() : Next
                                End Sub
         start.Start()
@@ -21,103 +28,101 @@ Module Tests
         Return If(failed = 0, 0, 1)
     End Function
 
-    Sub RunAll()
-        Test("start", Sub()
-                          window = Application.OpenForms.OfType(Of capture_d_ecran.Form1).Single()
-                          Check(window.Visible AndAlso window.Text = "capture", "the program opens Form1")
-                      End Sub)
+    Sub Started()
+        window = Application.OpenForms.OfType(Of capture_d_ecran.Form1).Single()
+        Check(window.Visible AndAlso window.Text = "capture", "the program opens Form1")
+    End Sub
 
-        Test("capturer", Sub()
-                             Menu("fichier", "capturer")
-                             Check(Picture.Image.Size = Screen.PrimaryScreen.Bounds.Size, "an image of the screen's size")
-                             Toggle()
-                             Menu("fichier", "capturer")
-                             Check(window.Opacity = 1, "opaque again after a capture in mode pro")
-                             Toggle()
-                         End Sub)
+    Sub Capturer()
+        Menu("fichier", "capturer")
+        Check(Picture.Image.Size = Screen.PrimaryScreen.Bounds.Size, "an image of the screen's size")
+        Toggle()
+        Menu("fichier", "capturer")
+        Check(window.Opacity = 1, "opaque again after a capture in mode pro")
+        Toggle()
+    End Sub
 
-        Test("exporter", Sub()
-                             Dim saved = Path.Combine(temp, "export.png")
-                             Choose(saved, "Save")
-                             Menu("fichier", "exporter")
-                             Using written = Image.FromFile(saved)
-                                 Check(written.Size = Picture.Image.Size, "reads back with the captured image's size")
-                             End Using
-                         End Sub)
+    Sub Exporter()
+        Dim saved = Path.Combine(temp, "export.png")
+        Choose(saved, "Save")
+        Menu("fichier", "exporter")
+        Using written = Image.FromFile(saved)
+            Check(written.Size = Picture.Image.Size, "reads back with the captured image's size")
+        End Using
+    End Sub
 
-        Test("ouvrir", Sub()
-                           Dim chosen = Path.Combine(temp, "chosen.png")
-                           Using drawn As New Bitmap(40, 30)
-                               drawn.Save(chosen, Imaging.ImageFormat.Png)
-                           End Using
-                           Choose(chosen, "Open")
-                           Menu("fichier", "ouvrir")
-                           Dim shown = Picture.Image
-                           Check(shown.Size = New Size(40, 30), "the chosen file shows")
-                           Answer("DialogForm", Sub(dialog) Press(dialog, "Cancel"))
-                           Menu("fichier", "ouvrir")
-                           Check(Picture.Image Is shown, "cancel leaves it as it was")
-                       End Sub)
+    Sub Ouvrir()
+        Dim chosen = Path.Combine(temp, "chosen.png")
+        Using drawn As New Bitmap(40, 30)
+            drawn.Save(chosen, Imaging.ImageFormat.Png)
+        End Using
+        Choose(chosen, "Open")
+        Menu("fichier", "ouvrir")
+        Dim shown = Picture.Image
+        Check(shown.Size = New Size(40, 30), "the chosen file shows")
+        Answer("DialogForm", Sub(dialog) Press(dialog, "Cancel"))
+        Menu("fichier", "ouvrir")
+        Check(Picture.Image Is shown, "cancel leaves it as it was")
+    End Sub
 
-        Test("clé de license", Sub()
-                                   Check(Message(Sub() Menu("edition", "mode pro", "clé de license")) = "secret: clé pro pour mode pro", "the message")
-                               End Sub)
+    Sub CleDeLicense()
+        Check(Message(Sub() Menu("edition", "mode pro", "clé de license")) = "secret: clé pro pour mode pro", "the message")
+    End Sub
 
-        Test("mode pro box", Sub()
-                                 Check(Toggle() AndAlso Toggle(), "mode_pro opens on each toggle")
+    Sub ModeProBox()
+        Check(Toggle() AndAlso Toggle(), "mode_pro opens on each toggle")
+    End Sub
+
+    Sub Enregistreur()
+        Menu("enregistreur", "passer en mode enregistreur")
+        Dim recorder = Application.OpenForms.Cast(Of Form).Single(Function(open) open.Text = "enregistreur")
+        Dim folder = Directory.CreateDirectory(Path.Combine(temp, "frames")).FullName
+        Answer("DialogForm", Sub(dialog)
+                                 Dim browser As FolderBrowserDialog = dialog.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialog)
+                                 browser.SelectedPath = folder
+                                 Press(dialog, "OK")
                              End Sub)
+        Press(recorder, "enregistrer")
+        Wait(1800)
+        Press(recorder, "arrêter")
+        Dim frames = Directory.GetFiles(folder).Length
+        Wait(1200)
+        Check(frames >= 2 AndAlso Directory.GetFiles(folder).Length = frames, "frames while recording, none after")
+        For n = 1 To frames
+            Using frame = Image.FromFile(Path.Combine(folder, n & ".png"))
+                Check(frame.Size = Screen.PrimaryScreen.Bounds.Size, "frame " & n & " of the screen's size")
+            End Using
+        Next
+        Dim images = Directory.GetFiles(temp, "*.png", SearchOption.AllDirectories).Length
+        Answer("DialogForm", Sub(dialog) Press(dialog, "Cancel"))
+        Press(recorder, "enregistrer")
+        Wait(1200)
+        Check(Directory.GetFiles(temp, "*.png", SearchOption.AllDirectories).Length = images, "cancel writes nothing")
+    End Sub
 
-        Test("enregistreur", Sub()
-                                 Menu("enregistreur", "passer en mode enregistreur")
-                                 Dim recorder = Application.OpenForms.Cast(Of Form).Single(Function(open) open.Text = "enregistreur")
-                                 Dim folder = Directory.CreateDirectory(Path.Combine(temp, "frames")).FullName
-                                 Answer("DialogForm", Sub(dialog)
-                                                          Dim browser As FolderBrowserDialog = dialog.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialog)
-                                                          browser.SelectedPath = folder
-                                                          Press(dialog, "OK")
-                                                      End Sub)
-                                 Press(recorder, "enregistrer")
-                                 Wait(1800)
-                                 Press(recorder, "arrêter")
-                                 Dim frames = Directory.GetFiles(folder).Length
-                                 Wait(1200)
-                                 Check(frames >= 2 AndAlso Directory.GetFiles(folder).Length = frames, "frames while recording, none after")
-                                 For n = 1 To frames
-                                     Using frame = Image.FromFile(Path.Combine(folder, n & ".png"))
-                                         Check(frame.Size = Screen.PrimaryScreen.Bounds.Size, "frame " & n & " of the screen's size")
-                                     End Using
-                                     File.Delete(Path.Combine(folder, n & ".png"))
-                                 Next
-                                 Dim images = Directory.GetFiles(temp, "*.png", SearchOption.AllDirectories).Length
-                                 Answer("DialogForm", Sub(dialog) Press(dialog, "Cancel"))
-                                 Press(recorder, "enregistrer")
-                                 Wait(1200)
-                                 Check(Directory.GetFiles(temp, "*.png", SearchOption.AllDirectories).Length = images, "cancel writes nothing")
-                             End Sub)
-
-        Test("maj", Sub()
-                        Dim served As Byte() = {77, 65, 74, 33}
-                        Dim requests = 0
-                        Using listener As New Net.HttpListener
-                            listener.Prefixes.Add("http://127.0.0.1:48765/")
-                            listener.Start()
-                            Dim server As New Threading.Thread(Sub()
-                                                                   Try
-                                                                       Do
-                                                                           Dim context = listener.GetContext()
-                                                                           requests += 1
-                                                                           context.Response.OutputStream.Write(served, 0, served.Length)
-                                                                           context.Response.Close()
-                                                                       Loop
-                                                                   Catch
-                                                                   End Try
-                                                               End Sub) With {.IsBackground = True}
-                            server.Start()
-                            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: ce n'est pas la derniere version", "the first check says so")
-                            Check(Directory.Exists("C:\version 17.44") AndAlso File.ReadAllBytes("C:\capturecool/capture.exe").SequenceEqual(served), "the folders are made and the new version fetched")
-                            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: derniere version" AndAlso requests = 1, "the second check fetches nothing")
-                        End Using
-                    End Sub)
+    ' The test's App.config points urlmaj at this listener.
+    Sub Maj()
+        Dim served As Byte() = {77, 65, 74, 33}
+        Dim requests = 0
+        Using listener As New Net.HttpListener
+            listener.Prefixes.Add("http://127.0.0.1:48765/")
+            listener.Start()
+            Dim server As New Threading.Thread(Sub()
+                                                   Try
+                                                       Do
+                                                           Dim context = listener.GetContext()
+                                                           requests += 1
+                                                           context.Response.OutputStream.Write(served, 0, served.Length)
+                                                           context.Response.Close()
+                                                       Loop
+                                                   Catch
+                                                   End Try
+                                               End Sub) With {.IsBackground = True}
+            server.Start()
+            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: ce n'est pas la derniere version", "the first check says so")
+            Check(Directory.Exists("C:\version 17.44") AndAlso File.ReadAllBytes("C:\capturecool/capture.exe").SequenceEqual(served), "the folders are made and the new version fetched")
+            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: derniere version" AndAlso requests = 1, "the second check fetches nothing")
+        End Using
     End Sub
 
     Sub Test(name As String, body As Action)
