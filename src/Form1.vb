@@ -28,19 +28,30 @@ Public Class Form1
         Dim screenbitmap As New Bitmap(screenx, screeny)
         Dim screengraphic As Graphics = Graphics.FromImage(screenbitmap)
         screengraphic.CopyFromScreen(0, 0, 0, 0, New Size(screenx, screeny), CopyPixelOperation.SourceCopy)
+        screengraphic.Dispose()
+        Dim oldimage As Image = PictureBox1.Image
         PictureBox1.Image = screenbitmap
+        If oldimage IsNot Nothing Then oldimage.Dispose()
         ' Opacity above 1 is treated as fully opaque, so the window is restored whether or not it
         ' was hidden.
         Me.Opacity = 100
     End Sub
 
     Private Sub ExporterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExporterToolStripMenuItem.Click
+        If PictureBox1.Image Is Nothing Then
+            MsgBox("pas d'image à exporter", MsgBoxStyle.Exclamation, "exporter")
+            Return
+        End If
         Dim save As New SaveFileDialog
         save.Filter = "image png | *.png|image jpeg|*.jpg|oblelio image|*.gasli|obleliodata|*.obleliodata"
         save.FileName = ""
         save.Title = "choisir une destination"
         If save.ShowDialog = DialogResult.OK Then
-            PictureBox1.Image.Save(save.FileName)
+            If Path.GetExtension(save.FileName).ToLower() = ".jpg" Then
+                PictureBox1.Image.Save(save.FileName, ImageFormat.Jpeg)
+            Else
+                PictureBox1.Image.Save(save.FileName)
+            End If
         End If
     End Sub
 
@@ -60,7 +71,9 @@ Public Class Form1
         open.Title = "selectionner fichier obleliodata ou gasli ou png"
         If open.ShowDialog = DialogResult.OK Then
             ' Image.FromFile keeps the file locked until the image is disposed.
+            Dim oldimage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(open.FileName)
+            If oldimage IsNot Nothing Then oldimage.Dispose()
         End If
 
         If CheckBox1.Checked Then
@@ -89,14 +102,17 @@ Public Class Form1
         If System.IO.Directory.Exists("C:\" + Label1.Text) = True Then
             MsgBox("derniere version", MsgBoxStyle.Information, "maj")
         Else
-            ' Creating the folder first means every later check on this machine reports the latest
-            ' version.
-            System.IO.Directory.CreateDirectory("C:\" + Label1.Text)
             MsgBox("ce n'est pas la derniere version", MsgBoxStyle.Information, "maj")
             ' DownloadFile is synchronous, so the window stays unresponsive until the download
-            ' ends.
+            ' ends. The version's folder is made only once the download succeeded, so a failed one
+            ' is tried again at the next check.
             System.IO.Directory.CreateDirectory("C:\capturecool")
-            My.Computer.Network.DownloadFile(System.Configuration.ConfigurationManager.AppSettings("urlmaj"), "C:\capturecool/capture.exe")
+            Try
+                My.Computer.Network.DownloadFile(System.Configuration.ConfigurationManager.AppSettings("urlmaj"), "C:\capturecool/capture.exe")
+                System.IO.Directory.CreateDirectory("C:\" + Label1.Text)
+            Catch ex As System.Net.WebException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "maj")
+            End Try
 
 
         End If

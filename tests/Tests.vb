@@ -13,8 +13,8 @@ Module Tests
         AddHandler start.Tick, Sub()
                                    start.Stop()
                                    Test("start", AddressOf Started)
-                                   Test("capturer", AddressOf Capturer)
                                    Test("exporter", AddressOf Exporter)
+                                   Test("capturer", AddressOf Capturer)
                                    Test("ouvrir", AddressOf Ouvrir)
                                    Test("clé de license", AddressOf CleDeLicense)
                                    Test("mode pro box", AddressOf ModeProBox)
@@ -43,6 +43,11 @@ Module Tests
     End Sub
 
     Sub Exporter()
+        Dim cancel = Answer("DialogForm", Sub(dialog) Press(dialog, "Cancel"))
+        Dim said = Message(Sub() Menu("fichier", "exporter"))
+        cancel.Dispose()
+        Check(said = "exporter: pas d'image à exporter", "before any capture, says there is no image")
+        Menu("fichier", "capturer")
         Dim saved = Path.Combine(temp, "export.png")
         Choose(saved, "Save")
         Menu("fichier", "exporter")
@@ -100,10 +105,11 @@ Module Tests
         Check(Directory.GetFiles(temp, "*.png", SearchOption.AllDirectories).Length = images, "cancel writes nothing")
     End Sub
 
-    ' The test's App.config points urlmaj at this listener.
+    ' The test's App.config points urlmaj at this listener; nothing listens there for the first check.
     Sub Maj()
         Dim served As Byte() = {77, 65, 74, 33}
         Dim requests = 0
+        Check(Message(Sub() Menu("maj auto", "rechercher des maj")).StartsWith("maj: ce n'est pas la derniere version, maj: ") AndAlso Not Directory.Exists("C:\version 17.44"), "a failed download says so and is tried again")
         Using listener As New Net.HttpListener
             listener.Prefixes.Add("http://127.0.0.1:48765/")
             listener.Start()
@@ -119,7 +125,7 @@ Module Tests
                                                    End Try
                                                End Sub) With {.IsBackground = True}
             server.Start()
-            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: ce n'est pas la derniere version", "the first check says so")
+            Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: ce n'est pas la derniere version", "then says so again")
             Check(Directory.Exists("C:\version 17.44") AndAlso File.ReadAllBytes("C:\capturecool/capture.exe").SequenceEqual(served), "the folders are made and the new version fetched")
             Check(Message(Sub() Menu("maj auto", "rechercher des maj")) = "maj: derniere version" AndAlso requests = 1, "the second check fetches nothing")
         End Using
@@ -143,7 +149,7 @@ Module Tests
 
     ' Acts on the dialog of that type once it shows. The wait lets Mono's file dialog finish the
     ' thumbnails of the folder it opens in: a button pressed before that deadlocks it.
-    Sub Answer(typeName As String, act As Action(Of Form))
+    Function Answer(typeName As String, act As Action(Of Form)) As Timer
         Dim poll As New Timer With {.Interval = 100}
         AddHandler poll.Tick, Sub()
                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(open) open.GetType.Name = typeName AndAlso open.Visible)
@@ -153,7 +159,8 @@ Module Tests
                                   act(dialog)
                               End Sub
         poll.Start()
-    End Sub
+        Return poll
+    End Function
 
     Sub Press(owner As Control, text As String)
         owner.Controls.OfType(Of Button).First(Function(button) button.Text = text).PerformClick()
@@ -167,14 +174,22 @@ Module Tests
                              End Sub)
     End Sub
 
-    ' The caption and text of the message box that the action opens, answered with OK.
+    ' The captions and texts of the message boxes that the action opens, each answered with OK.
     Function Message(act As Action) As String
         Dim said = ""
-        Answer("MessageBoxForm", Sub(box)
-                                     said = box.Text & ": " & box.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)
-                                     Press(box, "OK")
-                                 End Sub)
-        act()
+        Dim poll As Timer = Nothing
+        Dim answerBox As Action(Of Form) = Nothing
+        answerBox = Sub(box)
+                        said &= If(said = "", "", ", ") & box.Text & ": " & box.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)
+                        Press(box, "OK")
+                        poll = Answer("MessageBoxForm", answerBox)
+                    End Sub
+        poll = Answer("MessageBoxForm", answerBox)
+        Try
+            act()
+        Finally
+            poll.Dispose()
+        End Try
         Return said
     End Function
 
